@@ -1,5 +1,5 @@
 <%@ Page Language="VB" AutoEventWireup="false" Inherits="LabResult_LabResultParameterscreen"
-    CodeFile="LabResultParameterscreen.aspx.vb" %>
+    CodeBehind="LabResultParameterscreen.aspx.vb" %>
 
 <!DOCTYPE html PUBLIC "-//W3C//DTD XHTML 1.0 Transitional//EN" "http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd">
 <html xmlns="http://www.w3.org/1999/xhtml">
@@ -26,7 +26,7 @@
     <asp:ScriptManager ID="scripmanager1" runat="server">
     </asp:ScriptManager>
     <div id="SummaryDiv" style="margin-top: 40px;height:550px;width:100%;box-sizing:border-box;padding:10px;overflow-y:auto;">
-        <asp:UpdatePanel runat="server" ID="UpdParameter" style="width: 98%; margin-top:10px!important;">
+        <asp:UpdatePanel runat="server" ID="UpdParameter">
             <ContentTemplate>
                 <div class="clearb">
                 </div>
@@ -471,7 +471,7 @@
                 <div id="ResultAutoVerifyDiv1" runat="server" class="bedshift_popup_txt1" style="display:none">
                                 Automatic Result Verification
                 </div>
-                 <div id="ResultAutoVerifyDiv2" runat="server" class="bedshift_popup_txt2" style="border: none; display:none">
+                 <div id="ResultAutoVerifyDiv2" runat="server" class="bedshift_popup_txt2" style="display:none">
                                <select id="cmbAutoRsltVerify" runat="server" class="YesNo">
                                     <option value="Y">Yes</option>
                                     <option value="N">No</option>

@@ -30,7 +30,7 @@ service postgresql start > /dev/null
 as_postgres() { su postgres -c "psql -qtAc \"$1\""; }
 [ "$(as_postgres "SELECT 1 FROM pg_roles WHERE rolname = 'lab'")" = 1 ] || as_postgres "CREATE ROLE lab LOGIN PASSWORD 'lab'"
 [ "$(as_postgres "SELECT 1 FROM pg_database WHERE datname = 'lab'")" = 1 ] || as_postgres "CREATE DATABASE lab OWNER lab"
-PGPASSWORD=lab psql -h 127.0.0.1 -U lab -d lab -q -f App_Data/schema.sql
+PGPASSWORD=lab PGOPTIONS="-c client_min_messages=warning" psql -h 127.0.0.1 -U lab -d lab -q -f App_Data/schema.sql
 
 mkdir -p run
 PATH="$root/stubs:$PATH" nohup fastcgi-mono-server4 /applications=/:"$root" /socket=tcp:127.0.0.1:9000 > run/fastcgi.log 2>&1 &

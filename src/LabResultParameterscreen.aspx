@@ -10,6 +10,25 @@
     <link href="../CSS/EMRPatientRecord.css" rel="stylesheet" type="text/css" />
     <link href="../css/NSStyle.css" rel="stylesheet" type="text/css" />
     <link href="../jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css" rel="stylesheet" />
+    <script src="../Scripts/jquery-1.10.2.min.js" type="text/javascript"></script>
+    <script type="text/javascript">
+        function ShowError(title, message) {
+            alert(title + ': ' + message);
+        }
+        // Digits only: other printable keys are refused, editing keys and shortcuts still work.
+        function numOnly(e) {
+            var key = e.which == null ? e.keyCode : e.which;
+            return e.ctrlKey || e.metaKey || key < 32 || (key >= 48 && key <= 57);
+        }
+        // Mode of call is enabled only while patient calling is "Y". It waits for the form, since
+        // a script block at the top of the form runs it before the controls exist.
+        function setPatientCallingCombobox() {
+            $(function () {
+                $('#cmbModeOFCall').prop('disabled', $('#cmbPatientCalling').val() != 'Y');
+            });
+        }
+        $(document).on('change', '#cmbPatientCalling', setPatientCallingCombobox);
+    </script>
     <style type="text/css">
         .bedshift_popup_txt1
         {
@@ -298,7 +317,7 @@
                 <div class="Clear">
                 </div>
                 
-                 <div class="bedshift_popup_txt2" id="pagenum" runat="server" style="border: none; display:none;" visible="false">
+                 <div class="bedshift_popup_txt2" id="pagenum" runat="server" style="border: none; display:none;">
                                <input type="checkbox" id="chkBWR" runat="server" />
                                         <label id="Label30" for="chkBWR" style="color:Black;font-weight:normal;">
                                             Bill Wise Reset</label>
@@ -515,7 +534,7 @@
                 <div class="Clear">
                 </div>
                 <input type="hidden" id="HidBilCounter" runat="server" />
-                    <asp:Button ID="btSave" runat="server" Text="Save[Alt+S]" CssClass="NewButton" Style="padding: 5px; height: 30px; width: 100px;" />
+                    <asp:Button ID="btSave" runat="server" Text="Save[Alt+S]" AccessKey="S" CssClass="NewButton" Style="padding: 5px; height: 30px; width: 100px;" />
             </ContentTemplate>
         </asp:UpdatePanel>
     </div>

@@ -18,8 +18,9 @@ Public Class LabResultParameterscreenTests
         Prepare("HOPEN", "TL1")
         Site.Sql("INSERT INTO BILLING_COUNTER VALUES ('OC1', 'Open Counter One', 'HOPEN'), ('OC2', 'Open Counter Two', 'HOPEN'), ('OC9', 'Other Hospital', 'HOTHER') ON CONFLICT DO NOTHING")
         Site.Sql("INSERT INTO LAB_PARAMETER_SETTING (MultiHospitalCode, Ou_Code, DefaultLab, DefaultLabTechnician, IPBillCounter, AgeRequired, WorkListRequired, " &
-                 "LastResultDetlDays, PendingProDispDuration, ResultPrintFooterNote, CallPatient, CallMode) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11)",
-                 "HOPEN", "TL1", "TL2", "TT2", "OC2", "N", "N", 0, 15, "Footer note ", "Y", "TKD")
+                 "LastResultDetlDays, PendingProDispDuration, ResultPrintFooterNote, CallPatient, CallMode, ShowPagenumber, ShowPagenumbertype) " &
+                 "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13)",
+                 "HOPEN", "TL1", "TL2", "TT2", "OC2", "N", "N", 0, 15, "Footer note ", "Y", "TKD", "Y", "CON")
 
         Dim html As String = New Site().SignIn("HOPEN", "TL1", "UOPEN")
 
@@ -34,6 +35,9 @@ Public Class LabResultParameterscreenTests
         Assert.Equal("", fields("txtlastresultdays"))
         Assert.Equal("15", fields("txtdisDuration"))
         Assert.Equal("Footer note", fields("txtResultPrintFooter"))
+        Assert.Contains("$('#pagenum').css('display', 'block');", html)
+        Assert.True(fields.ContainsKey("chkCon"))
+        Assert.False(fields.ContainsKey("chkBWR"))
     End Sub
 
     <Fact>
@@ -47,6 +51,7 @@ Public Class LabResultParameterscreenTests
         fields("txtResultPrintFooter") = " Printed here "
         fields("cmbOrganismGrpWiseAntiBioEntry") = "N"
         fields("cmbIntubatorConcentration") = "4"
+        fields("chkBWR") = "on"
         fields("btSave") = "Save[Alt+S]"
 
         Dim answer As String = person.Post(Site.Screen, fields)
@@ -59,6 +64,7 @@ Public Class LabResultParameterscreenTests
         Assert.Equal("Printed here", CStr(row("ResultPrintFooterNote")))
         Assert.Equal("N", CStr(row("OrgGrpWiseAntiEntry")))
         Assert.Equal("USAVE", CStr(row("UserCode")))
+        Assert.Equal("BNW", CStr(row("ShowPagenumbertype")))
         Dim micro As DataRow = Site.Sql("SELECT * FROM MICROBIOLOGY_SETTING WHERE HOSPITAL_CODE = @p0 AND OU_CODE = @p1", "HSAVE", "TL2").Rows(0)
         Assert.Equal("N", CStr(micro("ORG_GRP_WISE_ANTI_ENTRY")))
         Assert.Equal("4", CStr(micro("MIN_INTUBATOR_CONCENTRATION")))

@@ -36,6 +36,7 @@ Public Class LabResultParameterscreenTests
         Assert.Equal("15", fields("txtdisDuration"))
         Assert.Equal("Footer note", fields("txtResultPrintFooter"))
         Assert.Contains("$('#pagenum').css('display', 'block');", html)
+        Assert.Contains("<div id=""ResultAutoVerifyDiv2"" class=""bedshift_popup_txt2"">", html)
         Assert.True(fields.ContainsKey("chkCon"))
         Assert.False(fields.ContainsKey("chkBWR"))
     End Sub

@@ -175,6 +175,7 @@ Partial Class LabResult_LabResultParameterscreen
 
     Protected Sub btSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btSave.Click
         Try
+            _genFun.CheckSession()
             Dim _LabParamDTO As New LABParameterSettingDTO
             With _LabParamDTO
                 .AgeRequired = Me.cmbAgeRequired.Value

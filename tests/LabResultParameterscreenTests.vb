@@ -72,14 +72,24 @@ Public Class LabResultParameterscreenTests
     End Sub
 
     <Fact>
-    Public Sub OpeningWithoutSigningInLogsAndShowsTheError()
+    Public Sub OpeningOrSavingWithoutSigningInLogsAndShowsTheError()
         Dim log As String = Path.Combine(Site.Root, "App_Data", "LabResult.log")
         Dim before As Long = If(File.Exists(log), New FileInfo(log).Length, 0)
+        Dim stranger As New Site()
 
-        Dim html As String = New Site().Open(Site.Screen)
+        Dim html As String = stranger.Open(Site.Screen)
 
         Assert.Contains("ShowError('Error','Error on page load');", html)
         Assert.Contains("Method : Page_Load", File.ReadAllText(log).Substring(CInt(before)))
+
+        Dim fields As Dictionary(Of String, String) = Site.FormFields(html)
+        fields("btSave") = "Save[Alt+S]"
+        before = New FileInfo(log).Length
+        Dim answer As String = stranger.Post(Site.Screen, fields)
+
+        Assert.Contains("ShowError('Error','Error on save parameters');", answer)
+        Assert.DoesNotContain("microbiology", answer)
+        Assert.Contains("Method : btSave_Click , Exception: Session expired", File.ReadAllText(log).Substring(CInt(before)))
     End Sub
 
     <Fact>

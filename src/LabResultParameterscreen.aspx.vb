@@ -12,7 +12,7 @@ Partial Class LabResult_LabResultParameterscreen
     Dim _LabBLL As New Cylaza.Sysatro.CAS.Domain.LabResultBLL
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim AutoVerifgn As String
+        Dim DisplayAutoVerification As String
         ' Setup runs only on the first request; on postbacks the controls keep the values the user
         ' posted.
         If Page.IsPostBack = False Then
@@ -21,14 +21,14 @@ Partial Class LabResult_LabResultParameterscreen
                 ' Lists are bound before the saved settings are applied, so each stored code can
                 ' select an option that already exists.
                 Me.LoadDropDowns()
-                Me.LaadParameters()
-                AutoVerifgn = ConfigurationManager.AppSettings("DisplayAutoVerificationLabResult")
+                Me.LoadParameters()
+                DisplayAutoVerification = ConfigurationManager.AppSettings("DisplayAutoVerificationLabResult")
                 ' A missing app setting counts as "0". Only the exact value "1" removes the inline
                 ' display style and shows the auto-verify sections.
-                If IsNothing(AutoVerifgn) Then
-                    AutoVerifgn = "0"
+                If IsNothing(DisplayAutoVerification) Then
+                    DisplayAutoVerification = "0"
                 End If
-                If AutoVerifgn = "1" Then
+                If DisplayAutoVerification = "1" Then
                     Me.ResultAutoVerifyDiv1.Style.Remove("display")
                     Me.ResultAutoVerifyDiv2.Style.Remove("display")
                 End If
@@ -80,7 +80,7 @@ Partial Class LabResult_LabResultParameterscreen
     ''' this function loads parameters
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub LaadParameters()
+    Private Sub LoadParameters()
         Try
             Dim _LabParamDTO As New LABParameterSettingDTO
             ' Settings are read for the hospital and lab held in the session, not for anything
@@ -240,11 +240,11 @@ Partial Class LabResult_LabResultParameterscreen
                 .CheckedUserForMacineResultPrint = Me.cmbCheckedUsMechResult.Value
 
             End With
-            Dim Success1 As Boolean = False
+            Dim MicrobiologySuccess As Boolean = False
             ' Microbiology settings are saved first and separately. Their failure shows an error
             ' but does not stop the main save below.
-            Success1 = CBool((New Cylaza.Sysatro.CAS.Domain.LabResultBLL).SaveMicrobiologySettings())
-            If Success1 = False Then
+            MicrobiologySuccess = CBool((New Cylaza.Sysatro.CAS.Domain.LabResultBLL).SaveMicrobiologySettings())
+            If MicrobiologySuccess = False Then
                 Dim genfunction As New GenFunction
                 genfunction.RunScript(Me, "ShowError('Error','Failed to save microbiology settings ')", True)
             End If

@@ -54,8 +54,7 @@ Partial Class LabResult_LabResultParameterscreen
     Private Sub LoadDropDowns()
 
         Dim _billingBLL As New Cylaza.Sysatro.CAS.Domain.BillingBLL
-        Dim _dt As New DataTable
-        _dt = _billingBLL.GetCounter(Session("HoCode"))
+        Dim _dt As DataTable = _billingBLL.GetCounter(Session("HoCode"))
         Me.cmbInpatientbillCounter.DataSource = _dt
         Me.cmbInpatientbillCounter.DataTextField = "CNC_DESC"
         Me.cmbInpatientbillCounter.DataValueField = "CN_CODE"
@@ -82,10 +81,9 @@ Partial Class LabResult_LabResultParameterscreen
     ''' <remarks></remarks>
     Private Sub LoadParameters()
         Try
-            Dim _LabParamDTO As New LABParameterSettingDTO
             ' Settings are read for the hospital and lab held in the session, not for anything
             ' chosen on this page.
-            _LabParamDTO = _LabBLL.GetLabParameter(Session("HoCode"), Session("LbCode"))
+            Dim _LabParamDTO As LABParameterSettingDTO = _LabBLL.GetLabParameter(Session("HoCode"), Session("LbCode"))
 
             With _LabParamDTO
                 Me.cmbAgeRequired.Value = .AgeRequired
@@ -107,7 +105,7 @@ Partial Class LabResult_LabResultParameterscreen
                 Me.cmbHispathSampleNo.Value = .HistoPathoSamNoGen
                 Me.cmbOutsideResultEntry.Value = .OutsideResultEntry
                 Me.cmbPageBreakPrint.Value = CStr(.PrintPageBreak)
-                Me.cmbPrintstatusRV.Value = (.PrintStatusRV)
+                Me.cmbPrintstatusRV.Value = .PrintStatusRV
                 Me.txtdisDuration.Value = .PendingProDispDuration
                 Me.txtDoubleVerificationCaption.Value = .DblVerfiTestCaption.Trim
                 ' A stored 0 is shown blank. On save, Val("") gives 0 again, so the blank
@@ -232,7 +230,7 @@ Partial Class LabResult_LabResultParameterscreen
                 .SendSMSResultReady = Me.cmbSendSMSResultReady.Value
                 .formattedformpathologist = Me.cmbformatformpathology.Value
                 .ShowCancelReason = CChar(Me.cmbCancelReason.Value)
-                .CallPatient = CStr(Me.cmbPatientCalling.Value)
+                .CallPatient = Me.cmbPatientCalling.Value
                 .CallMode = Me.cmbModeOFCall.Value
                 .AutoResultVerify = Me.cmbAutoRsltVerify.Value
                 .TestGroupWiseFilter = Me.cmbTGFiltering.Value
@@ -240,19 +238,16 @@ Partial Class LabResult_LabResultParameterscreen
                 .CheckedUserForMacineResultPrint = Me.cmbCheckedUsMechResult.Value
 
             End With
-            Dim MicrobiologySuccess As Boolean = False
             ' Microbiology settings are saved first and separately. Their failure shows an error
             ' but does not stop the main save below.
-            MicrobiologySuccess = CBool((New Cylaza.Sysatro.CAS.Domain.LabResultBLL).SaveMicrobiologySettings())
+            Dim MicrobiologySuccess As Boolean = _LabBLL.SaveMicrobiologySettings()
             If MicrobiologySuccess = False Then
-                Dim genfunction As New GenFunction
-                genfunction.RunScript(Me, "ShowError('Error','Failed to save microbiology settings ')", True)
+                _genFun.RunScript(Me, "ShowError('Error','Failed to save microbiology settings ')", True)
             End If
 
 
 
-            Dim Success As Boolean = False
-            Success = _LabBLL.SaveParameters(_LabParamDTO)
+            Dim Success As Boolean = _LabBLL.SaveParameters(_LabParamDTO)
             If Success = True Then
                 ' setPatientCallingCombobox is run again after a save so the calling-mode control
                 ' is set to match the saved choice.
